@@ -225,7 +225,7 @@ L0:     MsgBox(Err.Number & Err.Description & Err.Erl)
     Private Sub BoxFisic_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles BoxEmoc.CheckedChanged, BoxFisic.CheckedChanged, BoxEst.CheckedChanged, BoxEsp.CheckedChanged, BoxAutoC.CheckedChanged, BoxDomini.CheckedChanged
         Call Recalcular(sender, e)
     End Sub
-    Private Sub DataC_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DataC.TextChanged
+    Private Sub DataC_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DataC.ValueChanged
         Call Recalcular(sender, e)
     End Sub
     Private Sub FechaN_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles FechaN.Validated

@@ -83,6 +83,17 @@ Public Class Form1Tests
         End Using
     End Sub
 
+    <Fact>
+    Sub ChangingTheReferenceDateRecalculates()
+        Using f = NewForm()
+            DrawChart(f, New Date(2016, 12, 16), New Date(2026, 12, 16), "anna")
+            Find(f, "DataC").Value = New Date(2026, 12, 18)
+            Application.DoEvents()
+            Assert.Equal("3654 Dias vividos", Find(f, "lbDiasV").Text)
+            Assert.Equal(CurveY(f, 3654, 23), Points(f, "PuntsF")(17).Y)
+        End Using
+    End Sub
+
     <Theory>
     <InlineData("2020-02-28", "2020-03-01", 2)>
     <InlineData("2019-12-31", "2020-01-01", 1)>
