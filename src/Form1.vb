@@ -97,7 +97,7 @@ L0:     MsgBox(Err.Number & Err.Description & Err.Erl)
         Grafic.Clear(Color.White)
         Call PreparaGrafico(Grafic)
         If BoxFisic.Checked Then
-            espectre = New Pen(Color.Red, 1)
+            espectre = New Pen(Color.Blue, 1)
             Grafic.DrawCurve(espectre, PuntsF)
         End If
         If BoxMental.Checked Then
@@ -105,7 +105,7 @@ L0:     MsgBox(Err.Number & Err.Description & Err.Erl)
             Grafic.DrawCurve(espectre, PuntsM)
         End If
         If BoxEmoc.Checked Then
-            espectre = New Pen(Color.Blue, 1)
+            espectre = New Pen(Color.Red, 1)
             Grafic.DrawCurve(espectre, PuntsE)
         End If
         If BoxPasion.Checked Then
@@ -145,7 +145,7 @@ L0:     MsgBox(Err.Number & Err.Description & Err.Erl)
         End If
 
         If BoxEsp.Checked Then
-            espectre = New Pen(Color.Yellow, 1)
+            espectre = New Pen(Color.Magenta, 1)
             Grafic.DrawCurve(espectre, PuntsEsp)
 
         End If
@@ -220,9 +220,9 @@ L0:     MsgBox(Err.Number & Err.Description & Err.Erl)
         Return Int((Any - 1899 - y) * 365.25 + DiasAnt)
     End Function
     ''' <summary>
-    ''' Only these six boxes recalculate when they change.
+    ''' Every curve box recalculates when it changes.
     ''' </summary>
-    Private Sub BoxFisic_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles BoxEmoc.CheckedChanged, BoxFisic.CheckedChanged, BoxEst.CheckedChanged, BoxEsp.CheckedChanged, BoxAutoC.CheckedChanged, BoxDomini.CheckedChanged
+    Private Sub BoxFisic_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles BoxEmoc.CheckedChanged, BoxFisic.CheckedChanged, BoxEst.CheckedChanged, BoxEsp.CheckedChanged, BoxAutoC.CheckedChanged, BoxDomini.CheckedChanged, BoxMental.CheckedChanged, BoxIntu.CheckedChanged, BoxPasion.CheckedChanged, BoxSabi.CheckedChanged
         Call Recalcular(sender, e)
     End Sub
     Private Sub DataC_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DataC.ValueChanged
@@ -259,8 +259,8 @@ L0:     MsgBox(Err.Number & Err.Description & Err.Erl)
 
     Private Sub tbNombre_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbNombre.Validated
         tbNombre.Text = UCase(tbNombre.Text)
-        ' Setting Fisic and Emoc fires CheckedChanged, so Recalcular also runs from there before
-        ' the explicit call.
+        ' Setting Fisic, Mental and Emoc fires CheckedChanged, so Recalcular also runs from there
+        ' before the explicit call.
         BoxFisic.Checked = True
         BoxMental.Checked = True
         BoxEmoc.Checked = True

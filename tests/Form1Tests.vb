@@ -94,6 +94,37 @@ Public Class Form1Tests
         End Using
     End Sub
 
+    <Fact>
+    Sub EveryCurveBoxRedrawsTheChartAtOnce()
+        Using f = NewForm()
+            DrawChart(f, New Date(2016, 12, 16), New Date(2026, 12, 16), "anna")
+            Dim c As Control = Find(f, "BioCanvas"), onScreen As New Bitmap(1, 1)
+            For Each pair In {({"BoxMental", "PuntsM"}), ({"BoxIntu", "PuntsIn"}), ({"BoxPasion", "PuntsP"}), ({"BoxSabi", "PuntsS"})}
+                Find(f, pair(0)).Checked = Not Find(f, pair(0)).Checked
+                Application.DoEvents()
+                Dim p = Points(f, pair(1))(5)
+                Using g = Graphics.FromImage(onScreen)
+                    g.CopyFromScreen(c.PointToScreen(p), Point.Empty, onScreen.Size)
+                End Using
+                Assert.Equal(Canvas(f).GetPixel(p.X, p.Y), onScreen.GetPixel(0, 0))
+            Next
+        End Using
+    End Sub
+
+    <Fact>
+    Sub CurvesAreDrawnInTheirBoxColour()
+        Using f = NewForm()
+            DrawChart(f, New Date(2016, 12, 16), New Date(2026, 12, 16), "anna")
+            For Each pair In {({"BoxFisic", "PuntsF"}), ({"BoxEmoc", "PuntsE"}), ({"BoxEsp", "PuntsEsp"})}
+                For Each box In f.Controls.OfType(Of CheckBox)()
+                    box.Checked = box.Name = pair(0)
+                Next
+                Dim p = Points(f, pair(1))(5), boxColour As Color = Find(f, pair(0)).ForeColor
+                Assert.Equal(boxColour.ToArgb(), Canvas(f).GetPixel(p.X, p.Y).ToArgb())
+            Next
+        End Using
+    End Sub
+
     <Theory>
     <InlineData("2020-02-28", "2020-03-01", 2)>
     <InlineData("2019-12-31", "2020-01-01", 1)>
