@@ -165,9 +165,8 @@ L0:     MsgBox(Err.Number & Err.Description & Err.Erl)
         TocX = BioCanvas.Width / 31
         dcalc = Dn(DataC.Value.Year, DataC.Value.Month, DataC.Value.Day) - Dn(FechaN.Value.Year, FechaN.Value.Month, FechaN.Value.Day)
         lbDiasV.Text = dcalc & " Dias vividos"
-        ' Day of life at the first of the reference month. This reads the birth fields stored by
-        ' FechaN_Validated, not FechaN.Value, so they stay 0 until that event has fired.
-        i = Dn(DataC.Value.Year, DataC.Value.Month, 1) - Dn(AnyN, MesN, DiaN)
+        ' Day of life at the first of the reference month, from the same birth date as the label.
+        i = Dn(DataC.Value.Year, DataC.Value.Month, 1) - Dn(FechaN.Value.Year, FechaN.Value.Month, FechaN.Value.Day)
 
         ' 33 points, indices 0 to 32, which fills the arrays declared with upper bound 32.
         For yy = 0 To 32

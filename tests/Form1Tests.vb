@@ -86,6 +86,10 @@ Public Class Form1Tests
     <Fact>
     Sub ChangingTheReferenceDateRecalculates()
         Using f = NewForm()
+            ' Before the birth date has been left, then after a whole chart.
+            Find(f, "FechaN").Value = New Date(2016, 12, 16)
+            Find(f, "DataC").Value = New Date(2021, 12, 18)
+            Assert.Equal(CurveY(f, 1828, 23), Points(f, "PuntsF")(17).Y)
             DrawChart(f, New Date(2016, 12, 16), New Date(2026, 12, 16), "anna")
             Find(f, "DataC").Value = New Date(2026, 12, 18)
             Application.DoEvents()
