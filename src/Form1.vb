@@ -159,6 +159,7 @@ L0:     MsgBox(Err.Number & Err.Description & Err.Erl)
         Dim i As Integer
         Dim yy As Integer
         Dim dcalc As Integer
+        Dim Grafic As Graphics
 
 
         ' Integer assignment rounds, so 526 / 31 = 16.97 gives 17 px per day.
@@ -198,7 +199,9 @@ L0:     MsgBox(Err.Number & Err.Description & Err.Erl)
             i = i + 1
         Next
         ' Draws immediately; Paint redraws later from the same stored points.
-        DibujaBios(BioCanvas.CreateGraphics)
+        Grafic = BioCanvas.CreateGraphics
+        DibujaBios(Grafic)
+        Grafic.Dispose()
 
         Exit Sub
 L0:     MsgBox(Err.Number & Err.Description & Err.Erl)
