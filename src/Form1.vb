@@ -127,7 +127,7 @@ L0:     MsgBox(Err.Number & Err.Description & Err.Erl)
         End If
 
         If BoxIntu.Checked Then
-            espectre = New Pen(Color.DarkRed, 1)
+            espectre = New Pen(Color.FromArgb(192, 64, 0), 1)
             Grafic.DrawCurve(espectre, PuntsIn)
 
         End If

@@ -119,7 +119,7 @@ Public Class Form1Tests
     Sub CurvesAreDrawnInTheirBoxColour()
         Using f = NewForm()
             DrawChart(f, New Date(2016, 12, 16), New Date(2026, 12, 16), "anna")
-            For Each pair In {({"BoxFisic", "PuntsF"}), ({"BoxEmoc", "PuntsE"}), ({"BoxEsp", "PuntsEsp"})}
+            For Each pair In {({"BoxFisic", "PuntsF"}), ({"BoxEmoc", "PuntsE"}), ({"BoxEsp", "PuntsEsp"}), ({"BoxIntu", "PuntsIn"})}
                 For Each box In f.Controls.OfType(Of CheckBox)()
                     box.Checked = box.Name = pair(0)
                 Next
