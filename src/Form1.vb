@@ -238,8 +238,8 @@ L0:     MsgBox(Err.Number & Err.Description & Err.Erl)
     End Sub
     Private Sub FechaN_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles FechaN.KeyPress
         ' Enter moves to the name box; Escape closes the form.
-        If e.KeyChar = Char.ConvertFromUtf32(13) Then tbNombre.Focus()
-        If e.KeyChar = Char.ConvertFromUtf32(27) Then Me.Close()
+        If e.KeyChar = ChrW(Keys.Enter) Then tbNombre.Focus()
+        If e.KeyChar = ChrW(Keys.Escape) Then Me.Close()
 
     End Sub
     Private Sub tbNombre_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles tbNombre.KeyPress
