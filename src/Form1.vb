@@ -25,13 +25,10 @@ Public Class Form1
         Dim espectre As Pen = Nothing
         Dim TocX As Integer
         Dim TocY As Integer
-        Dim h As Rectangle
         Dim tGris As Brush = Nothing
 
         TocX = BioCanvas.Width / 31
         TocY = BioCanvas.Height / 2
-        h = Me.ClientRectangle
-        h.Inflate(0, -BioCanvas.Height / 2)
         Grafic.Clear(Color.White)
 
         For DiaActual = 0 To 31
